@@ -131,9 +131,9 @@ Public Class Form1
                 ' which Asc is negative under a double-byte code page. If no such character comes
                 ' first, it stops at the dot of a three-letter extension.
                 If Mid(sss, i, 1) = "." And i + 3 = Len(sss) Then
-                    If Mid(sss, Len(sss) - 5, 2) = "A" Then
+                    If Mid(sss, Len(sss) - 5, 1) = "A" Then
                         tx3 = Mid(sss, Len(sss) - 5, 2)
-                        tx2 = Microsoft.VisualBasic.Left(sss, Len(sss) - 5)
+                        tx2 = Microsoft.VisualBasic.Left(sss, Len(sss) - 6)
 
                     Else
                         tx3 = "A3"
@@ -200,9 +200,9 @@ Public Class Form1
             sss = FileListBox1.SelectedItems.Item(nn - 1)
             For i = 1 To Len(sss)
                 If Mid(sss, i, 1) = "." And i + 3 = Len(sss) Then
-                    If Mid(sss, Len(sss) - 5, 2) = "A" Then
+                    If Mid(sss, Len(sss) - 5, 1) = "A" Then
                         tx3 = Mid(sss, Len(sss) - 5, 2)
-                        tx2 = Microsoft.VisualBasic.Left(sss, Len(sss) - 5)
+                        tx2 = Microsoft.VisualBasic.Left(sss, Len(sss) - 6)
 
                     Else
                         tx3 = "A3"
@@ -261,9 +261,9 @@ Public Class Form1
             sss = FileListBox1.SelectedItems.Item(nn - 1)
             For i = 1 To Len(sss)
                 If Mid(sss, i, 1) = "." And i + 3 = Len(sss) Then
-                    If Mid(sss, Len(sss) - 5, 2) = "A" Then
+                    If Mid(sss, Len(sss) - 5, 1) = "A" Then
                         tx3 = Mid(sss, Len(sss) - 5, 2)
-                        tx2 = Microsoft.VisualBasic.Left(sss, Len(sss) - 5)
+                        tx2 = Microsoft.VisualBasic.Left(sss, Len(sss) - 6)
 
                     Else
                         tx3 = "A3"

@@ -24,6 +24,7 @@ Module Module2
         Form1.DataGridView1.Rows(temp).Cells(0).Value = tx1
         Form1.DataGridView1.Rows(temp).Cells(1).Value = tx2
         Form1.DataGridView1.Rows(temp).Cells(2).Value = tx3
+        Form1.DataGridView1.Rows(temp).Cells(3).Value = Nothing
         Form1.DataGridView1.Rows(temp).Cells(4).Value = False
         lbzongshu = Form1.DataGridView1.RowCount
         Form1.ToolStripStatusLabel3.Text = "共　" & lbzongshu & "　行"
@@ -60,6 +61,7 @@ Module Module2
         Form1.DataGridView1.Rows(0).Cells(0).Value = tx1
         Form1.DataGridView1.Rows(0).Cells(1).Value = tx2
         Form1.DataGridView1.Rows(0).Cells(2).Value = tx3
+        Form1.DataGridView1.Rows(0).Cells(3).Value = Nothing
         Form1.DataGridView1.Rows(0).Cells(4).Value = False
         lbzongshu = Form1.DataGridView1.RowCount
         Form1.ToolStripStatusLabel3.Text = "共　" & lbzongshu & "　行"
