@@ -63,7 +63,8 @@ Module Zhushou
         Dim g As DataGridView = F1().DataGridView1
         Dim r(g.RowCount - 1) As String
         For i = 0 To g.RowCount - 1
-            r(i) = String.Join("|", Enumerable.Range(0, 5).Select(Function(j) CStr(g.Rows(i).Cells(j).Value)))
+            Dim h As DataGridViewRow = g.Rows(i)
+            r(i) = String.Join("|", Enumerable.Range(0, 5).Select(Function(j) CStr(h.Cells(j).Value)))
         Next
         Return r
     End Function
