@@ -6,20 +6,14 @@ Namespace Microsoft.VisualBasic.Compatibility.VB6
         Private lujing As String = System.IO.Directory.GetCurrentDirectory()
         Private moshi As String = "*.*"
 
-        Public Property Path() As String
-            Get
-                Return lujing
-            End Get
+        Public WriteOnly Property Path() As String
             Set(ByVal value As String)
                 lujing = value
                 Shuaxin()
             End Set
         End Property
 
-        Public Property Pattern() As String
-            Get
-                Return moshi
-            End Get
+        Public WriteOnly Property Pattern() As String
             Set(ByVal value As String)
                 moshi = value
                 Shuaxin()
