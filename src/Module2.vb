@@ -197,7 +197,7 @@ Module Module2
             Form1.DataGridView1.Rows(i).Cells(1).Value = sr.ReadLine()
             Form1.DataGridView1.Rows(i).Cells(2).Value = sr.ReadLine()
             Form1.DataGridView1.Rows(i).Cells(3).Value = sr.ReadLine()
-            Form1.DataGridView1.Rows(i).Cells(4).Value = sr.ReadLine()
+            Form1.DataGridView1.Rows(i).Cells(4).Value = CBool(sr.ReadLine())
         Next
         xiangmumc = sr.ReadLine()
         xiangmugg = sr.ReadLine()

@@ -131,6 +131,8 @@ Public Class LiebiaoTests
         xiangmugs = ""
         liebiaoduqu(wj)
         Assert.Equal(yuan, Hang())
+        Assert.Equal(Of Object)(True, F1().DataGridView1.Rows(0).Cells(4).FormattedValue)
+        Assert.Equal(Of Object)(False, F1().DataGridView1.Rows(1).Cells(4).FormattedValue)
         Assert.Equal({"项目", "规格", "公司"}, {xiangmumc, xiangmugg, xiangmugs})
         Assert.Equal("共　2　行", F1().ToolStripStatusLabel3.Text)
     End Sub
