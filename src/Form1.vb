@@ -28,7 +28,6 @@ Public Class Form1
         Dim RegKeyy As Microsoft.Win32.RegistryKey = RegKey.OpenSubKey("software\Autodesk\AutoCAD\", False)
         If RegKeyy IsNot Nothing Then
             For i = 0 To RegKeyy.SubKeyCount - 1
-                nm = RegKeyy.GetSubKeyNames()(i)
                 If Microsoft.VisualBasic.Left(RegKeyy.GetSubKeyNames()(i), 1) = "R" Then
                     nm = RegKeyy.GetSubKeyNames()(i)
                 End If
@@ -44,6 +43,7 @@ Public Class Form1
 
         Dim nm2 As String = ""
         Dim ppl As Double = 0
+        If RegKeyy IsNot Nothing Then RegKeyy.Close()
         RegKeyy = RegKey.OpenSubKey("software\THSOFT\", False)
         If RegKeyy IsNot Nothing Then
             For i = 0 To RegKeyy.SubKeyCount - 1
@@ -418,7 +418,7 @@ Public Class Form1
         cs(1) = "执行将当前列表项输出到AUTOCAD图纸目录表格操作"
         cs(0) = cs(1) & vbLf & vbCr & cs(2) & vbLf & vbCr & cs(3) & vbLf & vbCr & cs(4)
 
-        kk = MsgBox(cs(0), 31, "执行生成图纸目录操作")
+        kk = MsgBox(cs(0), vbQuestion Or vbOKCancel, "执行生成图纸目录操作")
         ' Only OK (1) goes on to output.
         If kk <> 1 Then Exit Sub
         cadmulu(yi, p, mk)

@@ -191,6 +191,11 @@ Module Module2
         ' The first line is converted to Integer, and setting RowCount adds or drops grid rows to
         ' match before they are filled.
         Form1.DataGridView1.RowCount = sr.ReadLine()
+        ' A missing file or a first line that is no number leaves the list as it was.
+        If Err.Number <> 0 Then
+            sr.Close()
+            Exit Sub
+        End If
         lbzongshu = Form1.DataGridView1.RowCount
         For i = 0 To Form1.DataGridView1.RowCount - 1
             Form1.DataGridView1.Rows(i).Cells(0).Value = sr.ReadLine()
@@ -224,6 +229,7 @@ Module Module2
             ' three values give one file. FileMode.Create truncates an existing file, and nothing
             ' is written, so each file is empty. Names come from lbb, not from the grid.
             fsa = New IO.FileStream(Application.StartupPath & "\DWGfiles\" & lbb(i).tuhao & lbb(i).tuming & lbb(i).tufu & ".dwg", IO.FileMode.Create, IO.FileAccess.Write)
+            fsa.Close()
         Next
         MsgBox("文件导出生成成功", , "列表操作提示")
     End Sub

@@ -23,6 +23,7 @@ Public Class CadmuluTests
         F1().CheckBox1.Checked = False
         pcnmbl = True
         Dim hang = Shengcheng()
+        Assert.Equal(MessageBoxButtons.OKCancel, Anniu)
         Dim wenzi = hang.Where(Function(h) h.StartsWith("TEXT")).Select(Function(h) Regex.Match(h, "\[(.*)\]").Groups(1).Value)
         Dim tou = {"项目", "规格", "公司", "序号", "图号", "图名", "图幅", "附注"}
         Dim yiqie = {"图纸目录"}.Concat(tou).Concat({"1", "LCM1000-1", "立柱框架", "A3", "附注一", "2", "LCM1000-2", "底座", "A4", "3", "LCM1000-3", "横梁", "A1", "附注三"})

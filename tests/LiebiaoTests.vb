@@ -48,11 +48,16 @@ Public Class LiebiaoTests
 
     <Fact>
     Sub Jiaru_ZhiYouTuhaoDeMingziQuTufu()
-        Dim d = Wenjianjia("GB5783-M10A4.dwg")
+        Dim d = Wenjianjia("GB5783-M10A4.dwg", "GB5782-M8A2.dwg", "GB5781-M6A1.dwg")
         She()
         Xuan(d, "GB5783-M10A4.dwg")
         F1().ToolStripMenuItem2.PerformClick()
-        Assert.Equal({"|GB5783-M10|A4||False"}, Hang())
+        Xuan(d, "GB5782-M8A2.dwg")
+        F1().ToolStripMenuItem3.PerformClick()
+        lbdangqian = 1
+        Xuan(d, "GB5781-M6A1.dwg")
+        F1().ToolStripMenuItem1.PerformClick()
+        Assert.Equal({"|GB5782-M8|A2||False", "|GB5781-M6|A1||False", "|GB5783-M10|A4||False"}, Hang())
     End Sub
 
     <Fact>
@@ -146,6 +151,10 @@ Public Class LiebiaoTests
         Dim w = Huida(Sub() F1().列表导出为DWG后缀名文件ToolStripMenuItem.PerformClick(), DialogResult.OK)
         Assert.Equal({"文件导出生成成功"}, w)
         Assert.Equal({"LCM1000-1立柱框架A3.dwg", "LCM1000-2底座A4.dwg"}, IO.Directory.GetFiles(mulu).Select(Function(f) IO.Path.GetFileName(f)).OrderBy(Function(f) f))
+        ' Each file is closed again, so it can be opened for writing at once.
+        For Each f In IO.Directory.GetFiles(mulu)
+            IO.File.Open(f, IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.None).Close()
+        Next
     End Sub
 
     <Fact>

@@ -22,6 +22,9 @@ Module Zhushou
         m.Invoke(kongjian, {If(e, EventArgs.Empty)})
     End Sub
 
+    ' The buttons of the last message box that Huida answered.
+    Public Anniu As MessageBoxButtons
+
     ' Runs dongzuo, answering each message box it shows with the next of daan; returns their texts.
     Function Huida(ByVal dongzuo As Action, ParamArray daan() As DialogResult) As List(Of String)
         Dim wenzi As New List(Of String)
@@ -31,6 +34,7 @@ Module Zhushou
                                For Each f As Form In Application.OpenForms
                                    If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible AndAlso daguo.Add(f) Then
                                        wenzi.Add(CStr(f.GetType().GetField("msgbox_text", Yincang).GetValue(f)))
+                                       Anniu = f.GetType().GetField("msgbox_buttons", Yincang).GetValue(f)
                                        f.DialogResult = daan(wenzi.Count - 1)
                                        Exit For
                                    End If
