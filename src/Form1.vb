@@ -42,7 +42,6 @@ Public Class Form1
         End If
 
         Dim nm2 As String = ""
-        Dim ppl As Double = 0
         If RegKeyy IsNot Nothing Then RegKeyy.Close()
         RegKeyy = RegKey.OpenSubKey("software\THSOFT\", False)
         If RegKeyy IsNot Nothing Then
@@ -103,7 +102,7 @@ Public Class Form1
         ' lbdangqian is zero-based. The status bar shows it one-based between full-width spaces
         ' (ChrW(12288)), matching the designer text.
         lbdangqian = DataGridView1.CurrentCell.RowIndex
-        ToolStripStatusLabel4.Text = "当前操作第" & ChrW(12288) & CStr(lbdangqian + 1) & ChrW(12288) & "行"
+        ToolStripStatusLabel4.Text = "当前操作第" & ChrW(12288) & (lbdangqian + 1) & ChrW(12288) & "行"
     End Sub
 
     Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
@@ -307,7 +306,7 @@ Public Class Form1
         If DataGridView1.RowCount = 0 Then Exit Sub
         If lbdangqian < 0 Then Exit Sub
         ' A row is deleted only after the user confirms with OK.
-        Dim panduan As Integer = MsgBox("要删除第 " & CStr(lbdangqian + 1) & " 行吗？", vbQuestion Or vbOKCancel, "执行删除行操作")
+        Dim panduan As Integer = MsgBox("要删除第 " & (lbdangqian + 1) & " 行吗？", vbQuestion Or vbOKCancel, "执行删除行操作")
         If panduan <> vbOK Then Exit Sub
         liebiaoshanchu(lbdangqian)
 
@@ -365,12 +364,10 @@ Public Class Form1
         SaveFileDialog1.FileName = ""
         SaveFileDialog1.ShowDialog()
         If SaveFileDialog1.FileName <> "" Then
-            Dim st As String
-            st = SaveFileDialog1.FileName
-            liebiaobaocun(st)
-            Dim dd As Integer = MsgBox("保存完毕", vbInformation, "保存文件列表")
+            liebiaobaocun(SaveFileDialog1.FileName)
+            MsgBox("保存完毕", vbInformation, "保存文件列表")
         Else
-            Dim dd As Integer = MsgBox("没有保存当前文件列表", vbExclamation, "保存文件列表错误")
+            MsgBox("没有保存当前文件列表", vbExclamation, "保存文件列表错误")
         End If
     End Sub
 
@@ -387,9 +384,7 @@ Public Class Form1
         OpenFileDialog1.FileName = ""
         OpenFileDialog1.ShowDialog()
         If OpenFileDialog1.FileName <> "" Then
-            Dim st As String
-            st = OpenFileDialog1.FileName
-            liebiaoduqu(st)
+            liebiaoduqu(OpenFileDialog1.FileName)
         End If
 
     End Sub
@@ -419,8 +414,8 @@ Public Class Form1
         cs(0) = cs(1) & vbLf & vbCr & cs(2) & vbLf & vbCr & cs(3) & vbLf & vbCr & cs(4)
 
         kk = MsgBox(cs(0), vbQuestion Or vbOKCancel, "执行生成图纸目录操作")
-        ' Only OK (1) goes on to output.
-        If kk <> 1 Then Exit Sub
+        ' Only OK goes on to output.
+        If kk <> vbOK Then Exit Sub
         cadmulu(yi, p, mk)
 
     End Sub
@@ -428,7 +423,6 @@ Public Class Form1
     Private Sub ToolStripStatusLabel5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripStatusLabel5.Click
         Dim cs(10) As String
         Dim hh As String
-        Dim st As Integer
         cs(1) = "图纸目录生成器Ver2.4"
 
         cs(2) = "程序设计：torletor"
@@ -441,7 +435,7 @@ Public Class Form1
         For chuangkou = 2 To 4
             hh = hh & vbLf & vbCr & vbLf & vbCr & cs(chuangkou)
         Next
-        st = MsgBox(hh, vbOKOnly, "关于程序")
+        MsgBox(hh, vbOKOnly, "关于程序")
 
         Dim at2 As String
         at2 = "1、程序采用VB.net开发，需要.NET Framework 2.0支持。"
@@ -462,8 +456,6 @@ Public Class Form1
 
     Private Sub 列表导出为DWG后缀名文件ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 列表导出为DWG后缀名文件ToolStripMenuItem.Click
         Dim bb As Integer
-        Dim yj As Boolean
-        Dim pp As Integer
         If DataGridView1.RowCount = 0 Then Exit Sub
 
         ' lbb is refreshed from the grid before daochu runs.
@@ -473,10 +465,6 @@ Public Class Form1
             lbb(bb).tufu = DataGridView1.Rows(bb).Cells(2).Value
             lbb(bb).fuzhu = DataGridView1.Rows(bb).Cells(3).Value
             lbb(bb).zong = DataGridView1.Rows(bb).Cells(4).Value
-            If lbb(bb).zong = True Then
-                yj = True
-                pp = pp + 1
-            End If
         Next
         daochu()
     End Sub
