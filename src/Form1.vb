@@ -25,11 +25,11 @@ Public Class Form1
         Dim RegKey As Microsoft.Win32.RegistryKey
         RegKey = Microsoft.Win32.Registry.LocalMachine
         ' Open the registry key in "Read Only" mode.
-        Dim RegKeyy As Microsoft.Win32.RegistryKey = RegKey.OpenSubKey("software\Autodesk\AutoCAD\", False)
-        If RegKeyy IsNot Nothing Then
-            For i = 0 To RegKeyy.SubKeyCount - 1
-                If Microsoft.VisualBasic.Left(RegKeyy.GetSubKeyNames()(i), 1) = "R" Then
-                    nm = RegKeyy.GetSubKeyNames()(i)
+        Dim RegSubKey As Microsoft.Win32.RegistryKey = RegKey.OpenSubKey("software\Autodesk\AutoCAD\", False)
+        If RegSubKey IsNot Nothing Then
+            For i = 0 To RegSubKey.SubKeyCount - 1
+                If Microsoft.VisualBasic.Left(RegSubKey.GetSubKeyNames()(i), 1) = "R" Then
+                    nm = RegSubKey.GetSubKeyNames()(i)
                 End If
             Next
         End If
@@ -42,11 +42,11 @@ Public Class Form1
         End If
 
         Dim nm2 As String = ""
-        If RegKeyy IsNot Nothing Then RegKeyy.Close()
-        RegKeyy = RegKey.OpenSubKey("software\THSOFT\", False)
-        If RegKeyy IsNot Nothing Then
-            For i = 0 To RegKeyy.SubKeyCount - 1
-                nm2 = RegKeyy.GetSubKeyNames()(i)
+        If RegSubKey IsNot Nothing Then RegSubKey.Close()
+        RegSubKey = RegKey.OpenSubKey("software\THSOFT\", False)
+        If RegSubKey IsNot Nothing Then
+            For i = 0 To RegSubKey.SubKeyCount - 1
+                nm2 = RegSubKey.GetSubKeyNames()(i)
                 ' nm2 keeps a name only when it starts with "PCCAD". Any other name is cleared so
                 ' it cannot count as found.
                 If Microsoft.VisualBasic.Left(nm2, 5) = "PCCAD" Then
@@ -64,7 +64,7 @@ Public Class Form1
             MsgBox("没有检测安装pccad，本程序将不自动调整图层，请正确安装使用pccad2002～2008版本！", vbExclamation, "友情提示")
             pcnmbl = False
         End If
-        If RegKeyy IsNot Nothing Then RegKeyy.Close()
+        If RegSubKey IsNot Nothing Then RegSubKey.Close()
     End Sub
 
 
@@ -316,15 +316,15 @@ Public Class Form1
         On Error Resume Next
         ' Row 0 cannot move up, and a negative index means no row is chosen.
         If lbdangqian < 1 Then Exit Sub
-        Dim topi As Integer
+        Dim buchang As Integer
         If Val(ComboBox1.SelectedItem) >= 1 And Val(ComboBox1.SelectedItem) <= 200 Then
-            topi = Val(ComboBox1.SelectedItem)
+            buchang = Val(ComboBox1.SelectedItem)
             ' Clamp so the row stops at row 0. From index 2, a step of 5 becomes 2.
-            If topi - 1 >= lbdangqian Then
-                topi = lbdangqian
+            If buchang - 1 >= lbdangqian Then
+                buchang = lbdangqian
             End If
         End If
-        liebiaoshangyi(lbdangqian, topi)
+        liebiaoshangyi(lbdangqian, buchang)
 
     End Sub
 
@@ -332,16 +332,16 @@ Public Class Form1
         On Error Resume Next
         ' The last row cannot move down.
         If lbdangqian + 1 >= DataGridView1.RowCount Then Exit Sub
-        Dim topi As Integer
+        Dim buchang As Integer
         If Val(ComboBox2.SelectedItem) >= 1 And Val(ComboBox2.SelectedItem) <= 200 Then
-            topi = Val(ComboBox2.SelectedItem)
+            buchang = Val(ComboBox2.SelectedItem)
             ' Clamp so the row stops at the last row. At index 2 of 5 rows, a step of 4 becomes 2
             ' and the row lands on index 4.
-            If topi + lbdangqian + 1 >= DataGridView1.RowCount Then
-                topi = DataGridView1.RowCount - lbdangqian - 1
+            If buchang + lbdangqian + 1 >= DataGridView1.RowCount Then
+                buchang = DataGridView1.RowCount - lbdangqian - 1
             End If
         End If
-        liebiaoxiayi(lbdangqian, topi)
+        liebiaoxiayi(lbdangqian, buchang)
     End Sub
 
     Private Sub PictureBox1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click

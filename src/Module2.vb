@@ -1,19 +1,19 @@
 Module Module2
     ''' <summary>
-    ''' temp is a zero-based position from 0 to RowCount. The row at temp and all rows below it
+    ''' hang is a zero-based position from 0 to RowCount. The row at hang and all rows below it
     ''' shift down one.
     ''' </summary>
-    Public Sub liebiaodangqianjiaru(ByVal temp As Integer)
+    Public Sub liebiaodangqianjiaru(ByVal hang As Integer)
         '在指定位置加入一行空行，并且将原列表向下移一行
-        If temp = 0 Then
+        If hang = 0 Then
             Form1.ToolStripStatusLabel4.Text = "当前操作第　" & (lbdangqian + 1) & "　行"
         End If
         Form1.DataGridView1.RowCount = Form1.DataGridView1.RowCount + 1
         If Form1.DataGridView1.RowCount > 1 Then
             ' Copies run from the bottom up so each row is read before it is overwritten. Example:
-            ' 3 rows, temp = 1: RowCount becomes 4, row 2 goes to 3, row 1 goes to 2, and row 1
+            ' 3 rows, hang = 1: RowCount becomes 4, row 2 goes to 3, row 1 goes to 2, and row 1
             ' then takes the new values.
-            For k = Form1.DataGridView1.RowCount To temp + 2 Step -1
+            For k = Form1.DataGridView1.RowCount To hang + 2 Step -1
                 Form1.DataGridView1.Rows(k - 1).Cells(0).Value = Form1.DataGridView1.Rows(k - 2).Cells(0).Value
                 Form1.DataGridView1.Rows(k - 1).Cells(1).Value = Form1.DataGridView1.Rows(k - 2).Cells(1).Value
                 Form1.DataGridView1.Rows(k - 1).Cells(2).Value = Form1.DataGridView1.Rows(k - 2).Cells(2).Value
@@ -21,11 +21,11 @@ Module Module2
                 Form1.DataGridView1.Rows(k - 1).Cells(4).Value = Form1.DataGridView1.Rows(k - 2).Cells(4).Value
             Next
         End If
-        Form1.DataGridView1.Rows(temp).Cells(0).Value = tx1
-        Form1.DataGridView1.Rows(temp).Cells(1).Value = tx2
-        Form1.DataGridView1.Rows(temp).Cells(2).Value = tx3
-        Form1.DataGridView1.Rows(temp).Cells(3).Value = Nothing
-        Form1.DataGridView1.Rows(temp).Cells(4).Value = False
+        Form1.DataGridView1.Rows(hang).Cells(0).Value = tx1
+        Form1.DataGridView1.Rows(hang).Cells(1).Value = tx2
+        Form1.DataGridView1.Rows(hang).Cells(2).Value = tx3
+        Form1.DataGridView1.Rows(hang).Cells(3).Value = Nothing
+        Form1.DataGridView1.Rows(hang).Cells(4).Value = False
         lbzongshu = Form1.DataGridView1.RowCount
         Form1.ToolStripStatusLabel3.Text = "共　" & lbzongshu & "　行"
     End Sub
@@ -67,7 +67,7 @@ Module Module2
         Form1.ToolStripStatusLabel3.Text = "共　" & lbzongshu & "　行"
     End Sub
 
-    Public Sub liebiaoshanchu(ByVal temp As Integer)
+    Public Sub liebiaoshanchu(ByVal hang As Integer)
         '删除指定行
         If lbdangqian + 1 = Form1.DataGridView1.RowCount Then
             Form1.DataGridView1.RowCount = Form1.DataGridView1.RowCount - 1
@@ -78,9 +78,9 @@ Module Module2
             Exit Sub
 
         Else
-            ' Rows after temp move up one and the last row is dropped. Example: 4 rows, temp = 1:
+            ' Rows after hang move up one and the last row is dropped. Example: 4 rows, hang = 1:
             ' rows 2 and 3 go to 1 and 2, and RowCount becomes 3.
-            For m = temp To Form1.DataGridView1.RowCount - 2
+            For m = hang To Form1.DataGridView1.RowCount - 2
                 Form1.DataGridView1.Rows(m).Cells(0).Value = Form1.DataGridView1.Rows(m + 1).Cells(0).Value
                 Form1.DataGridView1.Rows(m).Cells(1).Value = Form1.DataGridView1.Rows(m + 1).Cells(1).Value
                 Form1.DataGridView1.Rows(m).Cells(2).Value = Form1.DataGridView1.Rows(m + 1).Cells(2).Value
@@ -96,63 +96,63 @@ Module Module2
     End Sub
 
     ''' <summary>
-    ''' Moves row temp1 down temp2 places, and the rows it passes each move up one. temp1 + temp2
+    ''' Moves row hang down buchang places, and the rows it passes each move up one. hang + buchang
     ''' must be below RowCount.
     ''' </summary>
-    Public Sub liebiaoxiayi(ByVal temp1 As Integer, ByVal temp2 As Integer)
-        '将某一行下移，步长为temp2
+    Public Sub liebiaoxiayi(ByVal hang As Integer, ByVal buchang As Integer)
+        '将某一行下移，步长为buchang
         Dim tp1 As String, tp2 As String, tp3 As String, tp4 As String, bv As Boolean
         ' The row is saved first because the loop overwrites it.
-        tp1 = Form1.DataGridView1.Rows(temp1).Cells(0).Value
-        tp2 = Form1.DataGridView1.Rows(temp1).Cells(1).Value
-        tp3 = Form1.DataGridView1.Rows(temp1).Cells(2).Value
-        tp4 = Form1.DataGridView1.Rows(temp1).Cells(3).Value
-        bv = Form1.DataGridView1.Rows(temp1).Cells(4).Value
-        For k = temp1 To temp1 + temp2 - 1
+        tp1 = Form1.DataGridView1.Rows(hang).Cells(0).Value
+        tp2 = Form1.DataGridView1.Rows(hang).Cells(1).Value
+        tp3 = Form1.DataGridView1.Rows(hang).Cells(2).Value
+        tp4 = Form1.DataGridView1.Rows(hang).Cells(3).Value
+        bv = Form1.DataGridView1.Rows(hang).Cells(4).Value
+        For k = hang To hang + buchang - 1
             Form1.DataGridView1.Rows(k).Cells(0).Value = Form1.DataGridView1.Rows(k + 1).Cells(0).Value
             Form1.DataGridView1.Rows(k).Cells(1).Value = Form1.DataGridView1.Rows(k + 1).Cells(1).Value
             Form1.DataGridView1.Rows(k).Cells(2).Value = Form1.DataGridView1.Rows(k + 1).Cells(2).Value
             Form1.DataGridView1.Rows(k).Cells(3).Value = Form1.DataGridView1.Rows(k + 1).Cells(3).Value
             Form1.DataGridView1.Rows(k).Cells(4).Value = Form1.DataGridView1.Rows(k + 1).Cells(4).Value
         Next
-        Form1.DataGridView1.Rows(temp1 + temp2).Cells(0).Value = tp1
-        Form1.DataGridView1.Rows(temp1 + temp2).Cells(1).Value = tp2
-        Form1.DataGridView1.Rows(temp1 + temp2).Cells(2).Value = tp3
-        Form1.DataGridView1.Rows(temp1 + temp2).Cells(3).Value = tp4
-        Form1.DataGridView1.Rows(temp1 + temp2).Cells(4).Value = bv
-        ' The highlight moves from lbdangqian, so temp1 must equal lbdangqian to keep it on the
+        Form1.DataGridView1.Rows(hang + buchang).Cells(0).Value = tp1
+        Form1.DataGridView1.Rows(hang + buchang).Cells(1).Value = tp2
+        Form1.DataGridView1.Rows(hang + buchang).Cells(2).Value = tp3
+        Form1.DataGridView1.Rows(hang + buchang).Cells(3).Value = tp4
+        Form1.DataGridView1.Rows(hang + buchang).Cells(4).Value = bv
+        ' The highlight moves from lbdangqian, so hang must equal lbdangqian to keep it on the
         ' moved row.
         Form1.DataGridView1.Rows(lbdangqian).Selected = False
-        lbdangqian = lbdangqian + temp2
+        lbdangqian = lbdangqian + buchang
         Form1.ToolStripStatusLabel4.Text = "当前操作第　" & (lbdangqian + 1) & "　行"
         Form1.DataGridView1.Rows(lbdangqian).Selected = True
     End Sub
-    Public Sub liebiaoshangyi(ByVal temp1 As Integer, ByVal temp2 As Integer)
+    Public Sub liebiaoshangyi(ByVal hang As Integer, ByVal buchang As Integer)
         '将某一行上移
         Dim tp1 As String, tp2 As String, tp3 As String, tp4 As String, bv As Boolean
-        tp1 = Form1.DataGridView1.Rows(temp1).Cells(0).Value
-        tp2 = Form1.DataGridView1.Rows(temp1).Cells(1).Value
-        tp3 = Form1.DataGridView1.Rows(temp1).Cells(2).Value
-        tp4 = Form1.DataGridView1.Rows(temp1).Cells(3).Value
-        bv = Form1.DataGridView1.Rows(temp1).Cells(4).Value
-        ' Example: temp1 = 5, temp2 = 2: row 4 goes to 5, row 3 goes to 4, and the saved row lands
+        tp1 = Form1.DataGridView1.Rows(hang).Cells(0).Value
+        tp2 = Form1.DataGridView1.Rows(hang).Cells(1).Value
+        tp3 = Form1.DataGridView1.Rows(hang).Cells(2).Value
+        tp4 = Form1.DataGridView1.Rows(hang).Cells(3).Value
+        bv = Form1.DataGridView1.Rows(hang).Cells(4).Value
+        ' Example: hang = 5, buchang = 2: row 4 goes to 5, row 3 goes to 4, and the saved row lands
         ' at 3.
-        For k = temp1 To temp1 - temp2 + 1 Step -1
+        For k = hang To hang - buchang + 1 Step -1
             Form1.DataGridView1.Rows(k).Cells(0).Value = Form1.DataGridView1.Rows(k - 1).Cells(0).Value
             Form1.DataGridView1.Rows(k).Cells(1).Value = Form1.DataGridView1.Rows(k - 1).Cells(1).Value
             Form1.DataGridView1.Rows(k).Cells(2).Value = Form1.DataGridView1.Rows(k - 1).Cells(2).Value
             Form1.DataGridView1.Rows(k).Cells(3).Value = Form1.DataGridView1.Rows(k - 1).Cells(3).Value
             Form1.DataGridView1.Rows(k).Cells(4).Value = Form1.DataGridView1.Rows(k - 1).Cells(4).Value
         Next
-        ' The target is taken from lbdangqian, so it equals temp1 - temp2 only when lbdangqian =
-        ' temp1.
-        Form1.DataGridView1.Rows(lbdangqian - temp2).Cells(0).Value = tp1
-        Form1.DataGridView1.Rows(lbdangqian - temp2).Cells(1).Value = tp2
-        Form1.DataGridView1.Rows(lbdangqian - temp2).Cells(2).Value = tp3
-        Form1.DataGridView1.Rows(lbdangqian - temp2).Cells(3).Value = tp4
-        Form1.DataGridView1.Rows(lbdangqian - temp2).Cells(4).Value = bv
+        ' The target is taken from lbdangqian, so it equals hang - buchang only when lbdangqian =
+        ' hang.
+        Form1.DataGridView1.Rows(lbdangqian - buchang).Cells(0).Value = tp1
+        Form1.DataGridView1.Rows(lbdangqian - buchang).Cells(1).Value = tp2
+        Form1.DataGridView1.Rows(lbdangqian - buchang).Cells(2).Value = tp3
+        Form1.DataGridView1.Rows(lbdangqian - buchang).Cells(3).Value = tp4
+        Form1.DataGridView1.Rows(lbdangqian - buchang).Cells(4).Value = bv
         Form1.DataGridView1.Rows(lbdangqian).Selected = False
-        lbdangqian = lbdangqian - temp2
+        lbdangqian = lbdangqian - buchang
         Form1.ToolStripStatusLabel4.Text = "当前操作第　" & (lbdangqian + 1) & "　行"
         Form1.DataGridView1.Rows(lbdangqian).Selected = True
     End Sub
